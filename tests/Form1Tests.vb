@@ -109,4 +109,31 @@ Public Class Form1Tests
             Assert.Equal(1, DialogsDuring(form, Sub() form.Find(Of Button)("Button1").PerformClick()))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub GoRenamesTheVolumesByTheirNumbers()
+        ' Needs stubs/register-winrar to have run, as .ci/run does. The data are volumes 1, 2, 11
+        ' and 12 of one 12-volume set made with Debian's rar; each lists alone.
+        Dim folder As String = NewFolder()
+        Dim data As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data")
+        For Each volume In {"01", "02", "11", "12"}
+            File.Copy(Path.Combine(data, "set.part" & volume & ".rar"), Path.Combine(folder, "wrong" & volume & ".bin"))
+        Next
+        File.WriteAllText(Path.Combine(folder, "notes.txt"), "not an archive")
+        Using form As DropForm = ShownForm()
+            form.Drop(folder)
+            form.Find(Of TextBox)("TextBox2").Text = "movie"
+            Dim go As Button = form.Find(Of Button)("Button3")
+            go.PerformClick()
+            Dim deadline As Date = Date.Now.AddSeconds(60)
+            Do While go.Enabled AndAlso Date.Now < deadline
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            Loop
+            Dim expected = {"movie.r00", "movie.r09", "movie.r10", "movie.rar", "notes.txt"}
+            Assert.Equal(expected, Directory.GetFiles(folder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))
+            Dim renamed = form.Find(Of TextBox)("TextBox5").Lines.Where(Function(l) l <> "").OrderBy(Function(l) l)
+            Assert.Equal({"File not supported", "movie.r00", "movie.r09", "movie.r10", "movie.rar"}, renamed)
+        End Using
+    End Sub
 End Class
