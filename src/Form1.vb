@@ -12,8 +12,8 @@ Public Class Form1
     Private Delegate Sub InvokeWithString(ByVal text As String)
     Private Sub Async_Data_Received(ByVal sender As Object, ByVal e As System.Diagnostics.DataReceivedEventArgs)
         ' Output events arrive off the UI thread, so the text is marshalled before it touches
-        ' TextBox4.
-        Me.Invoke(New InvokeWithString(AddressOf Sync_Output), e.Data)
+        ' TextBox4. Late output of an earlier rar.exe is dropped.
+        Me.Invoke(New InvokeWithString(Sub(text) If sender Is cmd Then Sync_Output(text)), e.Data)
     End Sub
     Private Sub Sync_Output(text As String)
         TextBox4.AppendText(text & Environment.NewLine)
@@ -60,8 +60,13 @@ Public Class Form1
                     newsub = TextBox2.Text & "." & newsub
                     TextBox5.AppendText(newsub & vbNewLine)
                     If fil.Name <> newsub Then
-                        ' RenameFile takes only a new name, so the file stays in its folder.
-                        My.Computer.FileSystem.RenameFile(filepath, newsub)
+                        ' RenameFile takes only a new name, so the file stays in its folder. A name
+                        ' that is already taken is reported, and the file keeps its own.
+                        Try
+                            My.Computer.FileSystem.RenameFile(filepath, newsub)
+                        Catch ex As IOException
+                            TextBox5.AppendText(ex.Message & vbNewLine)
+                        End Try
                     End If
                     ' Advances to the next file until the last one is done, then disables Go.
                     If l_index <> ListBox1.Items.Count - 1 Then
@@ -126,6 +131,7 @@ Public Class Form1
         ' Requires WinRAR's open command to be registered under HKEY_CLASSES_ROOT.
         Dim rk As RegistryKey = Registry.ClassesRoot.OpenSubKey("WinRAR\Shell\Open\Command")
         Dim obj As Object = rk.GetValue("")
+        rk.Close()
         Dim winrarloc As String = obj.ToString
         ' Drops the first character and the last 16 of the registered open command. The result
         ' must be the folder that holds rar.exe.

@@ -120,20 +120,33 @@ Public Class Form1Tests
             File.Copy(Path.Combine(data, "set.part" & volume & ".rar"), Path.Combine(folder, "wrong" & volume & ".bin"))
         Next
         File.WriteAllText(Path.Combine(folder, "notes.txt"), "not an archive")
+        ' Volumes 1 and 2 swapped: each one's new name is taken by the other.
+        Dim swapped As String = NewFolder()
+        File.Copy(Path.Combine(data, "set.part01.rar"), Path.Combine(swapped, "movie.r00"))
+        File.Copy(Path.Combine(data, "set.part02.rar"), Path.Combine(swapped, "movie.rar"))
         Using form As DropForm = ShownForm()
-            form.Drop(folder)
-            form.Find(Of TextBox)("TextBox2").Text = "movie"
             Dim go As Button = form.Find(Of Button)("Button3")
-            go.PerformClick()
-            Dim deadline As Date = Date.Now.AddSeconds(60)
-            Do While go.Enabled AndAlso Date.Now < deadline
-                Application.DoEvents()
-                Threading.Thread.Sleep(10)
-            Loop
-            Dim expected = {"movie.r00", "movie.r09", "movie.r10", "movie.rar", "notes.txt"}
-            Assert.Equal(expected, Directory.GetFiles(folder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))
-            Dim renamed = form.Find(Of TextBox)("TextBox5").Lines.Where(Function(l) l <> "").OrderBy(Function(l) l)
-            Assert.Equal({"File not supported", "movie.r00", "movie.r09", "movie.r10", "movie.rar"}, renamed)
+            Dim renamed = form.Find(Of TextBox)("TextBox5")
+            Dim names = Function(f As String) Directory.GetFiles(f).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n)
+            For Each f In {folder, swapped}
+                form.Drop(f)
+                form.Find(Of TextBox)("TextBox2").Text = "movie"
+                go.PerformClick()
+                Dim deadline As Date = Date.Now.AddSeconds(60)
+                Do While go.Enabled AndAlso Date.Now < deadline
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(10)
+                Loop
+                Assert.False(go.Enabled)
+                If f = folder Then
+                    Assert.Equal({"movie.r00", "movie.r09", "movie.r10", "movie.rar", "notes.txt"}, names(f))
+                    Assert.Equal({"File not supported", "movie.r00", "movie.r09", "movie.r10", "movie.rar"}, renamed.Lines.Where(Function(l) l <> "").OrderBy(Function(l) l))
+                Else
+                    ' Neither is renamed; each target is listed with the reason.
+                    Assert.Equal({"movie.r00", "movie.rar"}, names(f))
+                    Assert.Equal(4, renamed.Lines.Where(Function(l) l <> "").Count)
+                End If
+            Next
         End Using
     End Sub
 End Class
