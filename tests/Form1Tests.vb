@@ -128,25 +128,24 @@ Public Class Form1Tests
             Dim go As Button = form.Find(Of Button)("Button3")
             Dim renamed = form.Find(Of TextBox)("TextBox5")
             Dim names = Function(f As String) Directory.GetFiles(f).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n)
-            For Each f In {folder, swapped}
-                form.Drop(f)
-                form.Find(Of TextBox)("TextBox2").Text = "movie"
-                go.PerformClick()
-                Dim deadline As Date = Date.Now.AddSeconds(60)
-                Do While go.Enabled AndAlso Date.Now < deadline
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(10)
-                Loop
-                Assert.False(go.Enabled)
-                If f = folder Then
-                    Assert.Equal({"movie.r00", "movie.r09", "movie.r10", "movie.rar", "notes.txt"}, names(f))
-                    Assert.Equal({"File not supported", "movie.r00", "movie.r09", "movie.r10", "movie.rar"}, renamed.Lines.Where(Function(l) l <> "").OrderBy(Function(l) l))
-                Else
-                    ' Neither is renamed; each target is listed with the reason.
-                    Assert.Equal({"movie.r00", "movie.rar"}, names(f))
-                    Assert.Equal(4, renamed.Lines.Where(Function(l) l <> "").Count)
-                End If
-            Next
+            Dim runGo = Sub(f As String)
+                            form.Drop(f)
+                            form.Find(Of TextBox)("TextBox2").Text = "movie"
+                            go.PerformClick()
+                            Dim deadline As Date = Date.Now.AddSeconds(60)
+                            Do While go.Enabled AndAlso Date.Now < deadline
+                                Application.DoEvents()
+                                Threading.Thread.Sleep(10)
+                            Loop
+                            Assert.False(go.Enabled)
+                        End Sub
+            runGo(folder)
+            Assert.Equal({"movie.r00", "movie.r09", "movie.r10", "movie.rar", "notes.txt"}, names(folder))
+            Assert.Equal({"File not supported", "movie.r00", "movie.r09", "movie.r10", "movie.rar"}, renamed.Lines.Where(Function(l) l <> "").OrderBy(Function(l) l))
+            ' Neither is renamed; each target is listed with the reason.
+            runGo(swapped)
+            Assert.Equal({"movie.r00", "movie.rar"}, names(swapped))
+            Assert.Equal(4, renamed.Lines.Where(Function(l) l <> "").Count)
         End Using
     End Sub
 End Class
