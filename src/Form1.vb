@@ -27,8 +27,8 @@ Public Class Form1
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Dim fil As New FileInfo(filepath)
         Dim newsub As String
-        Dim i As Integer = Nothing
-        Dim j As Integer = Nothing
+        Dim i As Integer
+        Dim j As Integer
         ' The timer is stopped first because RarRenamer restarts it for the next attempt.
         Timer1.Stop()
         i = 0
@@ -38,7 +38,7 @@ Public Class Form1
                 Do
                     ' The last line containing "volume" wins, because j is overwritten on each
                     ' match.
-                    If TextBox4.Lines(i).ToString.Contains("volume") Then
+                    If TextBox4.Lines(i).Contains("volume") Then
                         j = i
                     End If
                     i = i + 1
@@ -49,7 +49,7 @@ Public Class Form1
                     ' the volume number. Volume 1 becomes "rar", and volume n becomes r(n-2),
                     ' zero-padded below 12. For example, 2 gives r00, 5 gives r03 and 12 gives
                     ' r10.
-                    newsub = System.Text.RegularExpressions.Regex.Replace(TextBox4.Lines(j).ToString.Substring(TextBox4.Lines(j).ToString.Length - 3, 3), "[^\d]", "")
+                    newsub = System.Text.RegularExpressions.Regex.Replace(TextBox4.Lines(j).Substring(TextBox4.Lines(j).Length - 3, 3), "[^\d]", "")
                     If newsub = "1" Then
                         newsub = "rar"
                     ElseIf newsub > 11 Then
