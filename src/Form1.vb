@@ -130,9 +130,8 @@ Public Class Form1
     Private Sub RarRenamer()
         ' Requires WinRAR's open command to be registered under HKEY_CLASSES_ROOT.
         Dim rk As RegistryKey = Registry.ClassesRoot.OpenSubKey("WinRAR\Shell\Open\Command")
-        Dim obj As Object = rk.GetValue("")
+        Dim winrarloc As String = rk.GetValue("").ToString
         rk.Close()
-        Dim winrarloc As String = obj.ToString
         ' Drops the first character and the last 16 of the registered open command. The result
         ' must be the folder that holds rar.exe.
         winrarloc = winrarloc.Substring(1, winrarloc.Length - 17)
@@ -170,13 +169,11 @@ Public Class Form1
     End Sub
 
     Private Sub PaypalDonateIcon_Click(sender As Object, e As EventArgs) Handles PaypalDonateIcon.Click
-        Dim strURL As String = "http://paypal.me/ExampleDonor"
-        System.Diagnostics.Process.Start(strURL)
+        System.Diagnostics.Process.Start("http://paypal.me/ExampleDonor")
     End Sub
 
     Private Sub BitcoinDonateIcon_Click(sender As Object, e As EventArgs) Handles BitcoinDonateIcon.Click
-        Dim strURL As String = "http://vendor.example/btc"
-        System.Diagnostics.Process.Start(strURL)
+        System.Diagnostics.Process.Start("http://vendor.example/btc")
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -184,12 +181,10 @@ Public Class Form1
     End Sub
 
     Private Sub Label7_Click(sender As Object, e As EventArgs) Handles Label7.Click
-        Dim strURL As String = "http://vendor.example/contact.php?inquire=Rar%20Extension%20Correction%20-%20Bug%20Report"
-        System.Diagnostics.Process.Start(strURL)
+        System.Diagnostics.Process.Start("http://vendor.example/contact.php?inquire=Rar%20Extension%20Correction%20-%20Bug%20Report")
     End Sub
 
     Private Sub Label8_Click(sender As Object, e As EventArgs) Handles Label8.Click
-        Dim strURL As String = "http://vendor.example/RarExtensionCorrection"
-        System.Diagnostics.Process.Start(strURL)
+        System.Diagnostics.Process.Start("http://vendor.example/RarExtensionCorrection")
     End Sub
 End Class
