@@ -143,7 +143,7 @@ Public Class Form1
             System.Text.Encoding.GetEncoding(System.Globalization.CultureInfo.CurrentUICulture.TextInfo.OEMCodePage)
             Dim enc As System.Text.Encoding = Nothing
             ' "l" lists the archive. The path is quoted so that spaces survive.
-            Dim psiargs As String = " l  " & Chr(34) & filepath & Chr(34)
+            Dim psiargs As String = " l  " & ControlChars.Quote & filepath & ControlChars.Quote
             With psi
                 .FileName = winrarloc
                 .Arguments = psiargs
